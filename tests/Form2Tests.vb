@@ -1,5 +1,3 @@
-Imports System.Reflection
-
 ''' <summary>
 ''' Form2's jobs, each through Form2 as Form1's button opens it: buttons pressed, the picture
 ''' box's own mouse events raised, and what was drawn read back from the screen. Places are in
@@ -70,7 +68,7 @@ Public Class Form2Tests
     Public Sub OpeningPromptsForCircleListsHeadingsAndDrawsAxesFromOrigin()
         Assert.Contains("円よ現れよボタンを押します。", f.Label3.Text)
         Assert.Equal(Headings, f.ListBox1.Items.Cast(Of String)())
-        Dim shot = Screen.Shot(f.PictureBox1)
+        Dim shot = ScreenCopy.Shot(f.PictureBox1)
         Assert.True(Near(shot, Px(0), Py(0), Gray))
         Assert.True(Near(shot, Px(15.5), Py(0), Gray))
         Assert.True(Near(shot, Px(0), Py(5.5), Gray))
@@ -89,7 +87,7 @@ Public Class Form2Tests
         Assert.Contains("直径＝6" & Chr(10), f.Label2.Text)
         Mouse("OnMouseDown", 0, 3.04)
 
-        Dim shot = Screen.Shot(f.PictureBox1)
+        Dim shot = ScreenCopy.Shot(f.PictureBox1)
         Assert.True(Near(shot, Px(0), Py(3), Color.Red))
         ' The confirmed radius is 3, not the 3.04 dragged to: the circle's top is at 6.
         Dim top = Enumerable.Range(0, Py(3)).First(Function(y) shot.GetPixel(Px(0), y).ToArgb() = Color.Blue.ToArgb())
@@ -102,7 +100,7 @@ Public Class Form2Tests
         MakeCircle(3)
         f.Button2.PerformClick()
         Drag(0, 3, 10, 3)
-        Dim shot = Screen.Shot(f.PictureBox1)
+        Dim shot = ScreenCopy.Shot(f.PictureBox1)
         Assert.True(Near(shot, Px(9.5), Py(0) + 2, Color.Black))
         Assert.False(Near(shot, Px(10.5), Py(0) + 2, Color.Black))
         Assert.True(Near(shot, Px(10), Py(6), Color.Blue))
@@ -114,9 +112,9 @@ Public Class Form2Tests
                           Assert.True(Near(atTurn, Px(Turn), Py(6), Color.Blue))
                       End Sub
         Mouse("OnMouseMove", 25, 3)
-        stopped(Screen.Shot(f.PictureBox1))
+        stopped(ScreenCopy.Shot(f.PictureBox1))
         Mouse("OnMouseDown", 25, 3)
-        stopped(Screen.Shot(f.PictureBox1))
+        stopped(ScreenCopy.Shot(f.PictureBox1))
     End Sub
 
     <Fact>
@@ -126,7 +124,7 @@ Public Class Form2Tests
         Drag(0, 3, 25, 3)
         Mouse("OnMouseDown", 25, 3)
         f.Button3.PerformClick()
-        Dim shot = Screen.Shot(f.PictureBox1)
+        Dim shot = ScreenCopy.Shot(f.PictureBox1)
         Assert.True(Near(shot, Px(Turn + 2.5), Py(3), Color.Red))
         Assert.True(Near(shot, Px(5.5), Py(-1.5), Color.Red))
         Assert.False(Near(shot, Px(6.5), Py(-1.5), Color.Red))
@@ -134,7 +132,7 @@ Public Class Form2Tests
         Assert.True(Near(shot, Px(6), Py(-3) + 15, Color.Blue))
         Assert.False(Near(shot, Px(5.4), Py(-3) + 15, Color.Blue))
 
-        Dim marker = Function() Columns(Screen.Shot(f.PictureBox1), Py(-1), Color.DeepPink)
+        Dim marker = Function() Columns(ScreenCopy.Shot(f.PictureBox1), Py(-1), Color.DeepPink)
         Drag(0, -2, 10, -2)
         Assert.All(marker(), Sub(x) Assert.InRange(x, Px(10) - 1, Px(10) + 1))
         Mouse("OnMouseMove", 25, -2)
@@ -159,14 +157,14 @@ Public Class Form2Tests
         f.Button2.PerformClick()
         f.Button5.PerformClick()
         f.Button6.PerformClick()
-        Dim shot = Screen.Shot(f.PictureBox1)
+        Dim shot = ScreenCopy.Shot(f.PictureBox1)
         Assert.False(Near(shot, Px(0), Py(6), Color.Blue))
         Assert.True(Near(shot, Px(15.5), Py(0), Gray))
         Assert.Equal(Headings, f.ListBox1.Items.Cast(Of String)())
 
         Drag(0, 0, 0, 2)
         Mouse("OnMouseDown", 0, 2)
-        shot = Screen.Shot(f.PictureBox1)
+        shot = ScreenCopy.Shot(f.PictureBox1)
         Assert.True(Near(shot, Px(0), Py(4), Color.Blue))
         Assert.False(Near(shot, Px(0), Py(6), Color.Blue))
     End Sub

@@ -18,16 +18,16 @@ Public Class StartTests
                     Try
                         Dim b = frm1.Button1
                         Dim p = b.PointToScreen(New Point(b.Width \ 2, b.Height \ 2))
-                        seen.Add(Screen.Pixel(p))
+                        seen.Add(ScreenCopy.Pixel(p))
                         b.PerformClick()
                         opened = Application.OpenForms.OfType(Of Form2)().Single()
-                        seen.Add(Screen.Pixel(p))
+                        seen.Add(ScreenCopy.Pixel(p))
                         opened.Button4.PerformClick()
-                        seen.Add(Screen.Pixel(p))
+                        seen.Add(ScreenCopy.Pixel(p))
                         openAfterEnd = opened.Visible
                         b.PerformClick()
                         reopened = Application.OpenForms.OfType(Of Form2)().Single()
-                        seen.Add(Screen.Pixel(p))
+                        seen.Add(ScreenCopy.Pixel(p))
                     Catch ex As Exception
                         failure = ex
                     Finally

@@ -2,7 +2,7 @@
 ''' Reads back what a form drew, from the screen itself: Form2 draws through CreateGraphics, which
 ''' a repaint or DrawToBitmap loses.
 ''' </summary>
-Module Screen
+Module ScreenCopy
     Sub Settle()
         For i = 1 To 20
             Application.DoEvents()
