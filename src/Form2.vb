@@ -216,6 +216,7 @@ Public Class Form2
 
         End If
 
+        B.Dispose()
     End Sub
     Sub GetBaseCircle(ByVal g As Graphics, ByVal cl As Color)
 
@@ -290,12 +291,12 @@ Public Class Form2
         End If
 
         ' delete traggered rectangle
-        Angcir = Xcir / Rcir
+        If Rcir <> 0 Then Angcir = Xcir / Rcir
 
         ' Dim equation by ycir By rcir Angcir
         p1X = xo + (Xcir - Rcir * Math.Sin(Angcir)) * Unit
         ' Rolling without slipping turns the circle by distance over radius, so Angcir = Xcir /
-        ' Rcir radians, and Rcir must be nonzero (a circle confirmed in mode 1). The red square
+        ' Rcir radians; with no circle confirmed yet (Rcir = 0) it stays at 0. The red square
         ' follows the point that touched the line at the start: x = Xcir - R·sin θ, height R -
         ' R·cos θ. For R = 3 it starts at the origin and lands on the line again at Xcir = 2π·3 ≈
         ' 18.85.

@@ -97,6 +97,10 @@ Public Class Form2Tests
 
     <Fact>
     Public Sub RollingLeavesLineAsLongAsRolledAndStopsAfterOneTurn()
+        ' Before any circle is confirmed the radius is 0, and dragging and clicking must not throw.
+        f.Button2.PerformClick()
+        Drag(0, 0, 10, 0)
+        Mouse("OnMouseDown", 10, 0)
         MakeCircle(3)
         f.Button2.PerformClick()
         Drag(0, 3, 10, 3)
