@@ -11,7 +11,6 @@ Public Class Form2
     Dim lstr1, lstr2, lstr3 As String
     Private Sub Form2_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         'Top Label Setting
-        Dim g = PictureBox1
         Dim hl As String
         hl = " " & Chr(10) & " 円よ現れよボタンを押します。" & Chr(10) & " " & Chr(10) & " " & Chr(10) & " " & Chr(10) & " " & Chr(10) & " " & Chr(10) & " " & Chr(10) & " " & Chr(10) & " " & Chr(10) & " " & Chr(10) & " " & Chr(10) & " "
         Label3.BackColor = Color.White
@@ -26,9 +25,9 @@ Public Class Form2
         ListBox1.Items.Add(" ")
         ListBox1.Items.Add(lstr3)
 
-        ' Picture Box g settings
-        BoxW = g.width
-        BoxH = g.height
+        ' Picture Box settings
+        BoxW = PictureBox1.Width
+        BoxH = PictureBox1.Height
         ' Sizes are read once here, and all drawing uses these numbers rather than the box's
         ' current size.
         xo = BoxW * 0.2
@@ -37,10 +36,10 @@ Public Class Form2
         Yl = BoxH * 0.5
         Ndim = 30
         Unit = Xl / (Ndim)
-        g.backcolor = Color.FromArgb(255, 250, 250, 250)
+        PictureBox1.BackColor = Color.FromArgb(255, 250, 250, 250)
         ' Erasing compares colours against this one, so it must equal the box background set just
         ' above.
-        deleteColor = g.backcolor
+        deleteColor = PictureBox1.BackColor
 
         modeFlag = 0
         ifMove = False
@@ -57,8 +56,7 @@ Public Class Form2
     End Sub
 
     Private Sub PictureBox1_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PictureBox1.MouseDown
-        Dim g = PictureBox1
-        Dim B = g.creategraphics
+        Dim g = PictureBox1.CreateGraphics()
         Dim p1 As Point
         Dim p2 As Point
         Dim pm As Pen
@@ -82,14 +80,14 @@ Public Class Form2
                 Rcir = 0
             Else
                 '円よ現れよボタンを押したのち、二回目のクリック時
-                B.Clear(g.backcolor)
-                DrawAxis(B)
+                g.Clear(PictureBox1.BackColor)
+                DrawAxis(g)
 
                 ' The confirmed radius is rounded to 0.1 unit, while during the drag it is not.
                 ' Ycir = Rcir keeps the circle resting on the x axis.
                 Ycir = Math.Round(yi, 1)
                 Rcir = Ycir
-                GetBaseCircle(B, Color.Blue)
+                GetBaseCircle(g, Color.Blue)
             End If
 
             'Rotating Circle 円が回っている状況
@@ -98,22 +96,22 @@ Public Class Form2
             ifMove = Not ifMove
             If Not ifMove Then '転がしている間　２回目のクリックのとき
 
-                B.Clear(g.backcolor)
-                DrawAxis(B)
+                g.Clear(PictureBox1.BackColor)
+                DrawAxis(g)
 
                 ' Capping the roll at 2π·Rcir stops it after exactly one turn, so the black line
                 ' left behind is one circumference long.
                 If xi > 2 * Math.PI * Rcir Then xi = 2 * Math.PI * Rcir
 
                 Xcir = xi
-                GetMovingCircle(B, Color.Blue)
+                GetMovingCircle(g, Color.Blue)
 
                 ' The purple line at the centre's height marks the path the centre travels while
                 ' rolling.
                 p1 = New Point(xo, BoxH - (yo + Ycir * Unit))
                 p2 = New Point(xo + Xl, BoxH - (yo + Ycir * Unit))
                 pm = New Pen(Color.Purple, 1)
-                B.DrawLine(pm, p1, p2)
+                g.DrawLine(pm, p1, p2)
             End If
 
 
@@ -137,8 +135,7 @@ Public Class Form2
     End Sub
 
     Private Sub PictureBox1_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PictureBox1.MouseMove
-        Dim g = PictureBox1
-        Dim B = g.creategraphics
+        Dim g = PictureBox1.CreateGraphics()
         Dim p1 As Point
         Dim p2 As Point
         Dim pm As Pen
@@ -152,36 +149,36 @@ Public Class Form2
         If modeFlag = 1 And ifMove Then
             ' Rotating Base Circle 原点から始まり、Y軸上を動く
 
-            GetBaseCircle(B, g.backcolor)
+            GetBaseCircle(g, PictureBox1.BackColor)
 
             ' The old circle was erased just above with the previous radius, so Ycir and Rcir may
             ' change only after that call.
             Ycir = yi
             Rcir = Ycir
-            GetBaseCircle(B, Color.Blue)
+            GetBaseCircle(g, Color.Blue)
             msg = " " & Chr(10) & "   半径＝" & Math.Round(Ycir, 1) & Chr(10) & "   直径＝" & 2 * Math.Round(Ycir, 1) & Chr(10) & " " & Chr(10) & " "
 
             Label2.Text = msg
             ' The axis is drawn last because the background-colour erase also wipes any axis
             ' pixels it crosses.
-            DrawAxis(B)
+            DrawAxis(g)
 
         ElseIf modeFlag = 2 And ifMove Then ' Rotating Circle 
 
             '     Erase Circle
-            GetMovingCircle(B, g.backcolor)
+            GetMovingCircle(g, PictureBox1.BackColor)
 
             If xi > 2 * Math.PI * Rcir Then xi = 2 * Math.PI * Rcir
             Xcir = xi
-            DrawAxis(B)
+            DrawAxis(g)
 
-            GetMovingCircle(B, Color.Blue)
+            GetMovingCircle(g, Color.Blue)
 
             p1 = New Point(xo, BoxH - (yo + Ycir * Unit))
             p2 = New Point(xo + Xl, BoxH - (yo + Ycir * Unit))
 
             pm = New Pen(Color.Purple, 2)
-            B.DrawLine(pm, p1, p2)
+            g.DrawLine(pm, p1, p2)
 
 
         ElseIf modeFlag = 3 And ifMove Then
@@ -193,7 +190,7 @@ Public Class Form2
             ' The previous marker, 0.5 to 2.5 units below the axis, is painted over in white
             ' before it is drawn again at the new x.
             pm = New Pen(Color.White, 1)
-            B.DrawLine(pm, p1, p2)
+            g.DrawLine(pm, p1, p2)
 
             If xi > 2 * Math.PI * Rcir Then xi = 2 * Math.PI * Rcir
             movingPnt.X = xi
@@ -202,21 +199,21 @@ Public Class Form2
             p2 = New Point(xo + movingPnt.X * Unit, BoxH - (yo - 2.5 * Unit))
 
             pm = New Pen(Color.DeepPink, 1)
-            B.DrawLine(pm, p1, p2)
+            g.DrawLine(pm, p1, p2)
 
             pm = New Pen(Color.Red, 2)
             p1 = New Point(xo, BoxH - (yo - 1.5 * Unit))
             p2 = New Point(xo + 2 * Rcir * Unit, BoxH - (yo - 1.5 * Unit))
-            B.DrawLine(pm, p1, p2)
+            g.DrawLine(pm, p1, p2)
 
             p1 = New Point(xo, BoxH - (yo - 2 * Unit))
             p2 = New Point(xo + Xl, BoxH - (yo - 2 * Unit))
             pm = New Pen(Color.FromArgb(255, 150, 180, 150), 1)
-            B.DrawLine(pm, p1, p2)
+            g.DrawLine(pm, p1, p2)
 
         End If
 
-        B.Dispose()
+        g.Dispose()
     End Sub
     Sub GetBaseCircle(ByVal g As Graphics, ByVal cl As Color)
 
@@ -376,8 +373,7 @@ Public Class Form2
 
     Private Sub Button1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button1.Click
         'Base Circle
-        Dim g = PictureBox1
-        Dim B = g.creategraphics
+        Dim g = PictureBox1.CreateGraphics()
         Dim msg As String
         Label2.Text = ""
         msg = " " & Chr(10) & " 原点をクリックして、Ｙ軸に沿って" & Chr(10) & " ドラッグします。" & Chr(10) & " " & Chr(10) & " 円が現れます。" & Chr(10) & " ２度目のクリックで、円を確定します。" & Chr(10) & " " & Chr(10) & " つぎに、１周回れボタンを押します。" & Chr(10) & " " & Chr(10) & " " & Chr(10) & " " & Chr(10) & " " & Chr(10) & " "
@@ -385,17 +381,16 @@ Public Class Form2
         Label3.Text = msg
 
 
-        B.Clear(g.backcolor)
+        g.Clear(PictureBox1.BackColor)
 
-        DrawAxis(B)
+        DrawAxis(g)
 
         modeFlag = 1
         ifMove = False
     End Sub
 
     Private Sub Button2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button2.Click
-        Dim g = PictureBox1
-        Dim B = g.creategraphics
+        Dim g = PictureBox1.CreateGraphics()
         Dim msg As String
         Dim p1 As Point
         Dim p2 As Point
@@ -409,7 +404,7 @@ Public Class Form2
         p1 = New Point(xo, BoxH - (yo + Ycir * Unit))
         p2 = New Point(xo + Xl, BoxH - (yo + Ycir * Unit))
         pm = New Pen(Color.Purple, 1)
-        B.DrawLine(pm, p1, p2)
+        g.DrawLine(pm, p1, p2)
 
         modeFlag = 2
         ifMove = False
@@ -418,8 +413,7 @@ Public Class Form2
 
     Private Sub Button3_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button3.Click
 
-        Dim g = PictureBox1
-        Dim B = g.creategraphics
+        Dim g = PictureBox1.CreateGraphics()
         Dim msg As String
         Dim p1 As Point
         Dim p2 As Point
@@ -443,23 +437,23 @@ Public Class Form2
         p2 = New Point(xo + (Xcir + Rcir) * Unit, BoxH - (yo + Ycir * Unit))
 
         pm = New Pen(Color.Red, 3)
-        B.DrawLine(pm, p1, p2)
+        g.DrawLine(pm, p1, p2)
 
         p1 = New Point(xo, BoxH - (yo - 1.5 * Unit))
         p2 = New Point(xo + 2 * Rcir * Unit, BoxH - (yo - 1.5 * Unit))
 
-        B.DrawLine(pm, p1, p2)
+        g.DrawLine(pm, p1, p2)
 
         p1 = New Point(xo, BoxH - (yo - 2 * Unit))
         p2 = New Point(xo + Xl, BoxH - (yo - 2 * Unit))
         pm = New Pen(Color.FromArgb(255, 150, 180, 150), 2)
-        B.DrawLine(pm, p1, p2)
+        g.DrawLine(pm, p1, p2)
 
 
         p1 = New Point(xo, BoxH - (yo - 3 * Unit))
         p2 = New Point(xo + Xl, BoxH - (yo - 3 * Unit))
         pm = New Pen(Color.Blue, 2)
-        B.DrawLine(pm, p1, p2)
+        g.DrawLine(pm, p1, p2)
 
         ''Draw segments of one unit diameter and Base Line
 
@@ -479,7 +473,7 @@ Public Class Form2
             Else
                 p2 = New Point(xo + segNum * unitD * Unit, BoxH - (yo - 3 * Unit - 10))
             End If
-            B.DrawLine(pm, p1, p2)
+            g.DrawLine(pm, p1, p2)
 
             segNum += 1
         Loop Until segNum > 40
@@ -488,23 +482,23 @@ Public Class Form2
         i = xo - 2 * Unit
         t = BoxH - (yo + 4)
         brs = New SolidBrush(Color.Black)
-        B.DrawString(msg, f, brs, i, t)
+        g.DrawString(msg, f, brs, i, t)
 
         msg = "直径"
         i = xo - 2 * Unit
         t = BoxH - (yo - 1.5 * Unit + 4)
         brs = New SolidBrush(Color.Red)
 
-        B.DrawString(msg, f, brs, i, t)
+        g.DrawString(msg, f, brs, i, t)
 
-        Call circleFill(B, xo, BoxH - (yo - 2 * Unit), 6, Color.Blue)
+        Call circleFill(g, xo, BoxH - (yo - 2 * Unit), 6, Color.Blue)
 
         msg = "直径単位目盛"
         i = xo - 5 * Unit
         t = BoxH - (yo - 3 * Unit + 4)
         brs = New SolidBrush(Color.Blue)
 
-        B.DrawString(msg, f, brs, i, t)
+        g.DrawString(msg, f, brs, i, t)
 
         modeFlag = 3
         ifMove = False
@@ -533,17 +527,16 @@ Public Class Form2
 
     Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click
         'Base Circle
-        Dim g = PictureBox1
-        Dim B = g.creategraphics
+        Dim g = PictureBox1.CreateGraphics()
         Dim msg As String
         Label2.Text = ""
         msg = " " & Chr(10) & " 原点をクリックして、Ｙ軸に沿って" & Chr(10) & " ドラッグします。" & Chr(10) & " " & Chr(10) & " 円が現れます。" & Chr(10) & " ２度目のクリックで、円を確定します。" & Chr(10) & " " & Chr(10) & " つぎに、１周回れボタンを押します。" & Chr(10) & " " & Chr(10) & " " & Chr(10) & " " & Chr(10) & " " & Chr(10) & " "
         Label3.ForeColor = Color.Gray
         Label3.Text = msg
 
-        B.Clear(g.backcolor)
+        g.Clear(PictureBox1.BackColor)
 
-        DrawAxis(B)
+        DrawAxis(g)
 
         modeFlag = 1
         ifMove = False
