@@ -313,9 +313,7 @@ Public Class Form2
     ''' the box repaints.
     ''' </summary>
     Private Sub PictureBox1_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles PictureBox1.Paint
-        Dim g As Graphics
-        g = e.Graphics
-        DrawAxis(g)
+        DrawAxis(e.Graphics)
 
     End Sub
     Sub DrawAxis(ByVal g As Graphics)
