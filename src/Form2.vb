@@ -420,8 +420,8 @@ Public Class Form2
         Dim f As New Font("MS UI Gothic", 14)
         Dim segNum As Integer
 
-        Dim i As Integer
-        Dim t As Integer
+        Dim strX As Integer
+        Dim strY As Integer
 
 
         '/-------------Bottom Label Setting----------/
@@ -477,26 +477,26 @@ Public Class Form2
         Loop Until segNum > 40
 
         msg = "円周"
-        i = xo - 2 * Unit
-        t = BoxH - (yo + 4)
+        strX = xo - 2 * Unit
+        strY = BoxH - (yo + 4)
         brs = New SolidBrush(Color.Black)
-        g.DrawString(msg, f, brs, i, t)
+        g.DrawString(msg, f, brs, strX, strY)
 
         msg = "直径"
-        i = xo - 2 * Unit
-        t = BoxH - (yo - 1.5 * Unit + 4)
+        strX = xo - 2 * Unit
+        strY = BoxH - (yo - 1.5 * Unit + 4)
         brs = New SolidBrush(Color.Red)
 
-        g.DrawString(msg, f, brs, i, t)
+        g.DrawString(msg, f, brs, strX, strY)
 
         Call circleFill(g, xo, BoxH - (yo - 2 * Unit), 6, Color.Blue)
 
         msg = "直径単位目盛"
-        i = xo - 5 * Unit
-        t = BoxH - (yo - 3 * Unit + 4)
+        strX = xo - 5 * Unit
+        strY = BoxH - (yo - 3 * Unit + 4)
         brs = New SolidBrush(Color.Blue)
 
-        g.DrawString(msg, f, brs, i, t)
+        g.DrawString(msg, f, brs, strX, strY)
 
         modeFlag = 3
         ifMove = False
